@@ -20,10 +20,25 @@ Module Module_Utils
       ' A zero client size cannot back a Bitmap, so the image is left unchanged.
       If .ClientSize.Width < 1 Or .ClientSize.Height < 1 Then Exit Sub
       ' The bitmap is recreated only on a size change and is otherwise reused between frames.
+      ' 32 bits, because Mono's PictureBox draws nothing of a 24-bit image as large as the box.
       If .Image Is Nothing OrElse .Image.Width <> .ClientSize.Width OrElse .Image.Height <> .ClientSize.Height Then
-        .Image = New Bitmap(.ClientRectangle.Width, .ClientRectangle.Height, Imaging.PixelFormat.Format24bppRgb)
+        .Image = New Bitmap(.ClientRectangle.Width, .ClientRectangle.Height, Imaging.PixelFormat.Format32bppRgb)
       End If
     End With
+  End Sub
+
+  ''' <summary>
+  ''' Saves a PNG of the form as it is on the screen into the program's folder, named with the
+  ''' prefix and the date and time. CopyFromScreen takes the child controls too.
+  ''' </summary>
+  Friend Sub SaveImage_(ByVal prefix As String, ByVal frm As Form)
+    Dim r As Rectangle = frm.Bounds
+    Using bmp As New Bitmap(r.Width, r.Height)
+      Using g As Graphics = Graphics.FromImage(bmp)
+        g.CopyFromScreen(r.Location, Point.Empty, r.Size)
+      End Using
+      bmp.Save(Pribevel.PlatformAdjustedFileName(Application.StartupPath & "\" & prefix & Now.ToString("yyyy-MM-dd_HH-mm-ss", GCI) & ".png", ""), Imaging.ImageFormat.Png)
+    End Using
   End Sub
 
   Friend Function ReplaceMultipleSpacesAndTrim(ByVal s As String) As String

@@ -1,0 +1,50 @@
+Imports System.IO
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub MainFormShowsVersionAndSlotValue()
+        Dim f As Form1 = OnUi(Function() Main())
+        Dim v As Version = GetType(Form1).Assembly.GetName().Version
+        Assert.Equal("Pribevel AdcTester - V" & v.Major & "." & v.Minor, OnUi(Function() f.Text))
+
+        ' Box 8 reads slot 98; full speed lets MID. voltage jump from 0 to the value at once.
+        OnUi(Sub()
+                 f.txt_NumSlot8.Text = "98"
+                 f.trk_Speed.Value = 10
+                 f.cmb_AnalysisType.SelectedIndex = 0
+                 f.cmb_Scale.SelectedIndex = 0
+             End Sub)
+        WriteSlot(98, 0)
+        Assert.True(WaitFor(Function() f.lbl_Value8.Text = "0.000"))
+        WriteSlot(98, 2.345)
+        Assert.True(WaitFor(Function() f.lbl_Value8.Text = "2.345"), OnUi(Function() f.lbl_Value8.Text))
+    End Sub
+
+    <Fact>
+    Public Sub SavedImageIsTheFormOnScreen()
+        Dim folder As String = OnUi(Function() Application.StartupPath)
+        Dim before() As String = Directory.GetFiles(folder, "BelmeVik_*.png")
+        OnUi(Sub() Main())
+        Threading.Thread.Sleep(500)
+        Dim f As Form1 = OnUi(Function() Main())
+        Dim size As Size = OnUi(Function() f.Size)
+        ' Where the first slot box lies in the picture
+        Dim box As Point = OnUi(Function() f.txt_NumSlot1.PointToScreen(New Point(3, 3)) - New Size(f.Location))
+        OnUi(Sub() SaveImage_("BelmeVik_", f))
+        Dim added() As String = Directory.GetFiles(folder, "BelmeVik_*.png").Except(before).ToArray
+        Assert.Single(added)
+        Try
+            Assert.Matches("BelmeVik_\d{4}-\d\d-\d\d_\d\d-\d\d-\d\d\.png$", added(0))
+            Using img As New Bitmap(added(0))
+                Assert.Equal(size, img.Size)
+                Assert.Equal(Color.White.ToArgb, img.GetPixel(box.X, box.Y).ToArgb)
+            End Using
+        Finally
+            File.Delete(added(0))
+        End Try
+    End Sub
+
+End Class
