@@ -29,10 +29,11 @@ Module Module_Utils
 
   ''' <summary>
   ''' Saves a PNG of the form as it is on the screen into the program's folder, named with the
-  ''' prefix and the date and time. CopyFromScreen takes the child controls too.
+  ''' prefix and the date and time. CopyFromScreen takes the child controls too. The client area is
+  ''' taken, because under Mono the frame belongs to the window manager and Bounds has only its origin.
   ''' </summary>
   Friend Sub SaveImage_(ByVal prefix As String, ByVal frm As Form)
-    Dim r As Rectangle = frm.Bounds
+    Dim r As Rectangle = frm.RectangleToScreen(frm.ClientRectangle)
     Using bmp As New Bitmap(r.Width, r.Height)
       Using g As Graphics = Graphics.FromImage(bmp)
         g.CopyFromScreen(r.Location, Point.Empty, r.Size)

@@ -27,12 +27,11 @@ Public Class StartTests
     Public Sub SavedImageIsTheFormOnScreen()
         Dim folder As String = OnUi(Function() Application.StartupPath)
         Dim before() As String = Directory.GetFiles(folder, "BelmeVik_*.png")
-        OnUi(Sub() Main())
-        Threading.Thread.Sleep(500)
         Dim f As Form1 = OnUi(Function() Main())
-        Dim size As Size = OnUi(Function() f.Size)
+        Threading.Thread.Sleep(500)
+        Dim size As Size = OnUi(Function() f.ClientSize)
         ' Where the first slot box lies in the picture
-        Dim box As Point = OnUi(Function() f.txt_NumSlot1.PointToScreen(New Point(3, 3)) - New Size(f.Location))
+        Dim box As Point = OnUi(Function() f.txt_NumSlot1.Location + New Size(3, 3))
         OnUi(Sub() SaveImage_("BelmeVik_", f))
         Dim added() As String = Directory.GetFiles(folder, "BelmeVik_*.png").Except(before).ToArray
         Assert.Single(added)
