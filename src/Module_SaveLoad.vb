@@ -171,7 +171,7 @@ Module Module_SaveLoad
         ' Created before the dialog so InitialDirectory exists; nothing changes if it is already
         ' there.
         System.IO.Directory.CreateDirectory(d.InitialDirectory)
-        d.Filter = "Configuration file (*.txt)|*txt"
+        d.Filter = "Configuration file (*.txt)|*.txt"
         d.OverwritePrompt = True
         d.FileName = "AdcTester_Configuration"
         If d.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
@@ -188,7 +188,7 @@ Module Module_SaveLoad
 
         d.InitialDirectory = Application.StartupPath & "\AdcTester_Configurations\"
         System.IO.Directory.CreateDirectory(d.InitialDirectory)
-        d.Filter = "Configuration file (*.txt)|*txt"
+        d.Filter = "Configuration file (*.txt)|*.txt"
 
         If d.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Load_INI(d.FileName)
