@@ -28,6 +28,7 @@ Partial Class Form2
         Me.pbox_Scope = New System.Windows.Forms.PictureBox()
         Me.pbox_Spectrum = New System.Windows.Forms.PictureBox()
         Me.pnl_Settings = New System.Windows.Forms.Panel()
+        Me.pnl_SettingsTop = New System.Windows.Forms.Panel()
         Me.lbl_Scope = New System.Windows.Forms.Label()
         Me.chk_ScopeNeg = New System.Windows.Forms.CheckBox()
         Me.chk_ScopeTrig = New System.Windows.Forms.CheckBox()
@@ -53,6 +54,7 @@ Partial Class Form2
         Me.split_Pictures.Panel2.SuspendLayout()
         Me.split_Pictures.SuspendLayout()
         Me.pnl_Settings.SuspendLayout()
+        Me.pnl_SettingsTop.SuspendLayout()
         Me.SuspendLayout()
         '
         'Timer1
@@ -90,46 +92,56 @@ Partial Class Form2
         Me.pbox_Spectrum.TabIndex = 0
         Me.pbox_Spectrum.TabStop = False
         '
+        'pnl_SettingsTop
+        '
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_Scope)
+        Me.pnl_SettingsTop.Controls.Add(Me.chk_ScopeNeg)
+        Me.pnl_SettingsTop.Controls.Add(Me.chk_ScopeTrig)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_ScopeVoltage)
+        Me.pnl_SettingsTop.Controls.Add(Me.tbar_ScopeVoltage)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_ScopeTime)
+        Me.pnl_SettingsTop.Controls.Add(Me.tbar_ScopeTime)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_Spectrum)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_SpecMaxDb)
+        Me.pnl_SettingsTop.Controls.Add(Me.txt_SpecMaxDb)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_SpecMinDb)
+        Me.pnl_SettingsTop.Controls.Add(Me.txt_SpecMinDb)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_SpecMaxFreq)
+        Me.pnl_SettingsTop.Controls.Add(Me.txt_SpecMaxFreq)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_SpecMinFreq)
+        Me.pnl_SettingsTop.Controls.Add(Me.txt_SpecMinFreq)
+        Me.pnl_SettingsTop.Controls.Add(Me.chk_SpecLogX)
+        Me.pnl_SettingsTop.Controls.Add(Me.chk_SpecLogY)
+        Me.pnl_SettingsTop.Controls.Add(Me.cmb_Spec_Window)
+        Me.pnl_SettingsTop.Controls.Add(Me.lbl_UserText)
+        Me.pnl_SettingsTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnl_SettingsTop.Location = New System.Drawing.Point(6, 0)
+        Me.pnl_SettingsTop.Name = "pnl_SettingsTop"
+        Me.pnl_SettingsTop.Size = New System.Drawing.Size(158, 380)
+        Me.pnl_SettingsTop.TabIndex = 0
+        '
         'pnl_Settings
         '
-        Me.pnl_Settings.Controls.Add(Me.lbl_Scope)
-        Me.pnl_Settings.Controls.Add(Me.chk_ScopeNeg)
-        Me.pnl_Settings.Controls.Add(Me.chk_ScopeTrig)
-        Me.pnl_Settings.Controls.Add(Me.lbl_ScopeVoltage)
-        Me.pnl_Settings.Controls.Add(Me.tbar_ScopeVoltage)
-        Me.pnl_Settings.Controls.Add(Me.lbl_ScopeTime)
-        Me.pnl_Settings.Controls.Add(Me.tbar_ScopeTime)
-        Me.pnl_Settings.Controls.Add(Me.lbl_Spectrum)
-        Me.pnl_Settings.Controls.Add(Me.lbl_SpecMaxDb)
-        Me.pnl_Settings.Controls.Add(Me.txt_SpecMaxDb)
-        Me.pnl_Settings.Controls.Add(Me.lbl_SpecMinDb)
-        Me.pnl_Settings.Controls.Add(Me.txt_SpecMinDb)
-        Me.pnl_Settings.Controls.Add(Me.lbl_SpecMaxFreq)
-        Me.pnl_Settings.Controls.Add(Me.txt_SpecMaxFreq)
-        Me.pnl_Settings.Controls.Add(Me.lbl_SpecMinFreq)
-        Me.pnl_Settings.Controls.Add(Me.txt_SpecMinFreq)
-        Me.pnl_Settings.Controls.Add(Me.chk_SpecLogX)
-        Me.pnl_Settings.Controls.Add(Me.chk_SpecLogY)
-        Me.pnl_Settings.Controls.Add(Me.cmb_Spec_Window)
-        Me.pnl_Settings.Controls.Add(Me.lbl_UserText)
         Me.pnl_Settings.Controls.Add(Me.txt_UserText)
+        Me.pnl_Settings.Controls.Add(Me.pnl_SettingsTop)
         Me.pnl_Settings.Dock = System.Windows.Forms.DockStyle.Right
         Me.pnl_Settings.Location = New System.Drawing.Point(530, 0)
         Me.pnl_Settings.Name = "pnl_Settings"
+        Me.pnl_Settings.Padding = New System.Windows.Forms.Padding(6, 0, 6, 6)
         Me.pnl_Settings.Size = New System.Drawing.Size(170, 500)
         Me.pnl_Settings.TabIndex = 1
         '
         'lbl_Scope
         '
         Me.lbl_Scope.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_Scope.Location = New System.Drawing.Point(6, 6)
+        Me.lbl_Scope.Location = New System.Drawing.Point(0, 6)
         Me.lbl_Scope.Name = "lbl_Scope"
         Me.lbl_Scope.Size = New System.Drawing.Size(158, 18)
         Me.lbl_Scope.Text = "Scope"
         '
         'chk_ScopeNeg
         '
-        Me.chk_ScopeNeg.Location = New System.Drawing.Point(6, 26)
+        Me.chk_ScopeNeg.Location = New System.Drawing.Point(0, 26)
         Me.chk_ScopeNeg.Name = "chk_ScopeNeg"
         Me.chk_ScopeNeg.Size = New System.Drawing.Size(76, 20)
         Me.chk_ScopeNeg.TabIndex = 1
@@ -137,7 +149,7 @@ Partial Class Form2
         '
         'chk_ScopeTrig
         '
-        Me.chk_ScopeTrig.Location = New System.Drawing.Point(86, 26)
+        Me.chk_ScopeTrig.Location = New System.Drawing.Point(80, 26)
         Me.chk_ScopeTrig.Name = "chk_ScopeTrig"
         Me.chk_ScopeTrig.Size = New System.Drawing.Size(78, 20)
         Me.chk_ScopeTrig.TabIndex = 2
@@ -145,14 +157,14 @@ Partial Class Form2
         '
         'lbl_ScopeVoltage
         '
-        Me.lbl_ScopeVoltage.Location = New System.Drawing.Point(6, 50)
+        Me.lbl_ScopeVoltage.Location = New System.Drawing.Point(0, 50)
         Me.lbl_ScopeVoltage.Name = "lbl_ScopeVoltage"
         Me.lbl_ScopeVoltage.Size = New System.Drawing.Size(158, 16)
         Me.lbl_ScopeVoltage.Text = "Volt / division"
         '
         'tbar_ScopeVoltage
         '
-        Me.tbar_ScopeVoltage.Location = New System.Drawing.Point(6, 66)
+        Me.tbar_ScopeVoltage.Location = New System.Drawing.Point(0, 66)
         Me.tbar_ScopeVoltage.Maximum = 20
         Me.tbar_ScopeVoltage.Name = "tbar_ScopeVoltage"
         Me.tbar_ScopeVoltage.Size = New System.Drawing.Size(158, 45)
@@ -161,14 +173,14 @@ Partial Class Form2
         '
         'lbl_ScopeTime
         '
-        Me.lbl_ScopeTime.Location = New System.Drawing.Point(6, 112)
+        Me.lbl_ScopeTime.Location = New System.Drawing.Point(0, 112)
         Me.lbl_ScopeTime.Name = "lbl_ScopeTime"
         Me.lbl_ScopeTime.Size = New System.Drawing.Size(158, 16)
         Me.lbl_ScopeTime.Text = "Time / division"
         '
         'tbar_ScopeTime
         '
-        Me.tbar_ScopeTime.Location = New System.Drawing.Point(6, 128)
+        Me.tbar_ScopeTime.Location = New System.Drawing.Point(0, 128)
         Me.tbar_ScopeTime.Maximum = 9
         Me.tbar_ScopeTime.Name = "tbar_ScopeTime"
         Me.tbar_ScopeTime.Size = New System.Drawing.Size(158, 45)
@@ -178,21 +190,21 @@ Partial Class Form2
         'lbl_Spectrum
         '
         Me.lbl_Spectrum.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_Spectrum.Location = New System.Drawing.Point(6, 180)
+        Me.lbl_Spectrum.Location = New System.Drawing.Point(0, 180)
         Me.lbl_Spectrum.Name = "lbl_Spectrum"
         Me.lbl_Spectrum.Size = New System.Drawing.Size(158, 18)
         Me.lbl_Spectrum.Text = "Spectrum"
         '
         'lbl_SpecMaxDb
         '
-        Me.lbl_SpecMaxDb.Location = New System.Drawing.Point(6, 204)
+        Me.lbl_SpecMaxDb.Location = New System.Drawing.Point(0, 204)
         Me.lbl_SpecMaxDb.Name = "lbl_SpecMaxDb"
         Me.lbl_SpecMaxDb.Size = New System.Drawing.Size(80, 16)
         Me.lbl_SpecMaxDb.Text = "Max dB"
         '
         'txt_SpecMaxDb
         '
-        Me.txt_SpecMaxDb.Location = New System.Drawing.Point(90, 202)
+        Me.txt_SpecMaxDb.Location = New System.Drawing.Point(84, 202)
         Me.txt_SpecMaxDb.Name = "txt_SpecMaxDb"
         Me.txt_SpecMaxDb.Size = New System.Drawing.Size(74, 20)
         Me.txt_SpecMaxDb.TabIndex = 5
@@ -200,14 +212,14 @@ Partial Class Form2
         '
         'lbl_SpecMinDb
         '
-        Me.lbl_SpecMinDb.Location = New System.Drawing.Point(6, 230)
+        Me.lbl_SpecMinDb.Location = New System.Drawing.Point(0, 230)
         Me.lbl_SpecMinDb.Name = "lbl_SpecMinDb"
         Me.lbl_SpecMinDb.Size = New System.Drawing.Size(80, 16)
         Me.lbl_SpecMinDb.Text = "Min dB"
         '
         'txt_SpecMinDb
         '
-        Me.txt_SpecMinDb.Location = New System.Drawing.Point(90, 228)
+        Me.txt_SpecMinDb.Location = New System.Drawing.Point(84, 228)
         Me.txt_SpecMinDb.Name = "txt_SpecMinDb"
         Me.txt_SpecMinDb.Size = New System.Drawing.Size(74, 20)
         Me.txt_SpecMinDb.TabIndex = 6
@@ -215,14 +227,14 @@ Partial Class Form2
         '
         'lbl_SpecMaxFreq
         '
-        Me.lbl_SpecMaxFreq.Location = New System.Drawing.Point(6, 256)
+        Me.lbl_SpecMaxFreq.Location = New System.Drawing.Point(0, 256)
         Me.lbl_SpecMaxFreq.Name = "lbl_SpecMaxFreq"
         Me.lbl_SpecMaxFreq.Size = New System.Drawing.Size(80, 16)
         Me.lbl_SpecMaxFreq.Text = "Max Hz"
         '
         'txt_SpecMaxFreq
         '
-        Me.txt_SpecMaxFreq.Location = New System.Drawing.Point(90, 254)
+        Me.txt_SpecMaxFreq.Location = New System.Drawing.Point(84, 254)
         Me.txt_SpecMaxFreq.Name = "txt_SpecMaxFreq"
         Me.txt_SpecMaxFreq.Size = New System.Drawing.Size(74, 20)
         Me.txt_SpecMaxFreq.TabIndex = 7
@@ -230,14 +242,14 @@ Partial Class Form2
         '
         'lbl_SpecMinFreq
         '
-        Me.lbl_SpecMinFreq.Location = New System.Drawing.Point(6, 282)
+        Me.lbl_SpecMinFreq.Location = New System.Drawing.Point(0, 282)
         Me.lbl_SpecMinFreq.Name = "lbl_SpecMinFreq"
         Me.lbl_SpecMinFreq.Size = New System.Drawing.Size(80, 16)
         Me.lbl_SpecMinFreq.Text = "Min Hz"
         '
         'txt_SpecMinFreq
         '
-        Me.txt_SpecMinFreq.Location = New System.Drawing.Point(90, 280)
+        Me.txt_SpecMinFreq.Location = New System.Drawing.Point(84, 280)
         Me.txt_SpecMinFreq.Name = "txt_SpecMinFreq"
         Me.txt_SpecMinFreq.Size = New System.Drawing.Size(74, 20)
         Me.txt_SpecMinFreq.TabIndex = 8
@@ -245,7 +257,7 @@ Partial Class Form2
         '
         'chk_SpecLogX
         '
-        Me.chk_SpecLogX.Location = New System.Drawing.Point(6, 306)
+        Me.chk_SpecLogX.Location = New System.Drawing.Point(0, 306)
         Me.chk_SpecLogX.Name = "chk_SpecLogX"
         Me.chk_SpecLogX.Size = New System.Drawing.Size(76, 20)
         Me.chk_SpecLogX.TabIndex = 9
@@ -254,7 +266,7 @@ Partial Class Form2
         'chk_SpecLogY
         '
         Me.chk_SpecLogY.Checked = True
-        Me.chk_SpecLogY.Location = New System.Drawing.Point(86, 306)
+        Me.chk_SpecLogY.Location = New System.Drawing.Point(80, 306)
         Me.chk_SpecLogY.Name = "chk_SpecLogY"
         Me.chk_SpecLogY.Size = New System.Drawing.Size(78, 20)
         Me.chk_SpecLogY.TabIndex = 10
@@ -265,22 +277,21 @@ Partial Class Form2
         Me.cmb_Spec_Window.DropDownHeight = 999
         Me.cmb_Spec_Window.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_Spec_Window.IntegralHeight = False
-        Me.cmb_Spec_Window.Location = New System.Drawing.Point(6, 332)
+        Me.cmb_Spec_Window.Location = New System.Drawing.Point(0, 332)
         Me.cmb_Spec_Window.Name = "cmb_Spec_Window"
         Me.cmb_Spec_Window.Size = New System.Drawing.Size(158, 21)
         Me.cmb_Spec_Window.TabIndex = 11
         '
         'lbl_UserText
         '
-        Me.lbl_UserText.Location = New System.Drawing.Point(6, 362)
+        Me.lbl_UserText.Location = New System.Drawing.Point(0, 362)
         Me.lbl_UserText.Name = "lbl_UserText"
         Me.lbl_UserText.Size = New System.Drawing.Size(158, 16)
         Me.lbl_UserText.Text = "Notes"
         '
         'txt_UserText
         '
-        Me.txt_UserText.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-            Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txt_UserText.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txt_UserText.Location = New System.Drawing.Point(6, 380)
         Me.txt_UserText.Multiline = True
         Me.txt_UserText.Name = "txt_UserText"
@@ -304,6 +315,8 @@ Partial Class Form2
         Me.split_Pictures.ResumeLayout(False)
         Me.pnl_Settings.ResumeLayout(False)
         Me.pnl_Settings.PerformLayout()
+        Me.pnl_SettingsTop.ResumeLayout(False)
+        Me.pnl_SettingsTop.PerformLayout()
         Me.ResumeLayout(False)
 
     End Sub
@@ -312,6 +325,7 @@ Partial Class Form2
     Friend WithEvents pbox_Scope As System.Windows.Forms.PictureBox
     Friend WithEvents pbox_Spectrum As System.Windows.Forms.PictureBox
     Friend WithEvents pnl_Settings As System.Windows.Forms.Panel
+    Friend WithEvents pnl_SettingsTop As System.Windows.Forms.Panel
     Friend WithEvents lbl_Scope As System.Windows.Forms.Label
     Friend WithEvents chk_ScopeNeg As System.Windows.Forms.CheckBox
     Friend WithEvents chk_ScopeTrig As System.Windows.Forms.CheckBox
