@@ -3,18 +3,6 @@ Imports System.IO
 Public Class ScopeTests
 
     ''' <summary>
-    ''' Shows "Scope and Spectrum" as its button does, with a 10 Hz sine of 0.5 V in the scope
-    ''' buffer; the sampler is held so that the buffer keeps it. Call it on the UI thread.
-    ''' </summary>
-    Private Function ShowScopeWithSine() As Form2
-        Dim f As Form1 = Main()
-        HoldSampling()
-        FillFifoWithSine(10, 0.5)
-        If Not f.btn_ScopeAndSpectrum.Checked Then f.btn_ScopeAndSpectrum.PerformClick()
-        Return ScopeWindow()
-    End Function
-
-    ''' <summary>
     ''' Distance in divisions from the centre to the highest bright pixel of the trace, away from
     ''' the texts at the top and the bottom.
     ''' </summary>
@@ -33,7 +21,7 @@ Public Class ScopeTests
     Public Sub TriggeredSineGivesTraceAndPeriod()
         Try
             OnUi(Sub()
-                     Dim s As Form2 = ShowScopeWithSine()
+                     Dim s As Form2 = ShowScopeWithSine(10)
                      s.chk_ScopeNeg.Checked = False
                      s.chk_ScopeTrig.Checked = True
                      s.tbar_ScopeVoltage.Value = 17
@@ -53,7 +41,7 @@ Public Class ScopeTests
         Dim config As String = Path.Combine(Path.GetTempPath(), "AdcTester_Configuration_Test.txt")
         Try
             OnUi(Sub()
-                     Dim s As Form2 = ShowScopeWithSine()
+                     Dim s As Form2 = ShowScopeWithSine(10)
                      Dim f As Form1 = Main()
                      f.txt_NumSlot3.NumericValueInteger = 33
                      f.cmb_AnalysisType.Text = "P.P. voltage"

@@ -45,11 +45,7 @@ Public Class SpectrumTests
     Public Sub EmptyOrWrongFieldsStillDraw()
         Try
             OnUi(Sub()
-                     Dim f As Form1 = Main()
-                     HoldSampling()
-                     FillFifoWithSine(37, 0.5)
-                     If Not f.btn_ScopeAndSpectrum.Checked Then f.btn_ScopeAndSpectrum.PerformClick()
-                     Dim s As Form2 = ScopeWindow()
+                     Dim s As Form2 = ShowScopeWithSine(37)
                      s.txt_SpecMinFreq.Text = ""
                      s.txt_SpecMaxFreq.Text = "abc"
                      s.txt_SpecMaxDb.Text = "-130"

@@ -64,6 +64,18 @@ Friend Module Ui
         Main().Timer1.Start()
     End Sub
 
+    ''' <summary>
+    ''' Shows "Scope and Spectrum" as its button does, with a sine of 0.5 V in the scope buffer; the
+    ''' sampling is held so that the buffer keeps it. Call it on the UI thread.
+    ''' </summary>
+    Friend Function ShowScopeWithSine(ByVal hz As Double) As Form2
+        Dim f As Form1 = Main()
+        HoldSampling()
+        FillFifoWithSine(hz, 0.5)
+        If Not f.btn_ScopeAndSpectrum.Checked Then f.btn_ScopeAndSpectrum.PerformClick()
+        Return ScopeWindow()
+    End Function
+
     Friend Function ScopeWindow() As Form2
         Return Global.BelmeVik.My.MyProject.Forms.Form2
     End Function
