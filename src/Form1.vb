@@ -57,9 +57,10 @@ Public Class Form1
         StopPribevelHAL()
     End Sub
 
-    Private Sub Form_Move(sender As Object, e As System.EventArgs) Handles Me.Move
-        ' Move also fires during setup and after closing starts. The guard keeps LimitFormPosition
-        ' and Form2 out of those phases.
+    Private Sub Form_Move(sender As Object, e As System.EventArgs) Handles Me.Move, Me.Resize
+        ' Move and Resize also fire during setup and after closing starts. The guard keeps
+        ' LimitFormPosition and Form2 out of those phases. Under Mono, minimizing and restoring
+        ' raise only Resize.
         If EventsAreEnabled = False Then Exit Sub
         LimitFormPosition(Me)
 

@@ -149,9 +149,9 @@ Module Module_SaveLoad
 
     Private Function MultilineToString(ByVal s As String) As String
 
-        ' Keeps multiline text on one line of the file; text that already contains "%M" comes back
-        ' as a line break.
-        Return s.Replace(vbCrLf, "%M")
+        ' Keeps multiline text on one line of the file, whether its lines end in vbCrLf or, as Mono's
+        ' TextBox writes them, in vbLf; text that already contains "%M" comes back as a line break.
+        Return s.Replace(vbCrLf, "%M").Replace(vbLf, "%M")
 
     End Function
 

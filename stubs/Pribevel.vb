@@ -3,7 +3,8 @@
 ' The HAL shares 1000 slots of Singles with the programs that read them. This stand-in reads them
 ' from the memory-mapped file Pribevel_Slots in the system's temp folder: 1000 little-endian
 ' Singles, slot N at byte 4 * N, created zero-filled when it is missing, so that any process can
-' write a signal into a slot while the program runs.
+' write a signal into a slot while the program runs. A slot that it does not hold (below 0 or past
+' 999) reads as 0, as a NaN slot does.
 Imports System.IO
 Imports System.IO.MemoryMappedFiles
 
@@ -28,9 +29,10 @@ Namespace Pribevel
                                             FileMode.OpenOrCreate, Nothing, 4 * SlotCount).CreateViewAccessor()
 
         ''' <summary>
-        ''' The slot's current value, 0 where it holds NaN.
+        ''' The slot's current value, 0 where it holds NaN or where there is no such slot.
         ''' </summary>
         Public Shared Function ReadSlot_NoNan(ByVal slot As Int32) As Single
+            If slot < 0 Or slot >= SlotCount Then Return 0
             Dim v As Single = m_View.ReadSingle(4 * slot)
             If Single.IsNaN(v) Then Return 0
             Return v

@@ -46,7 +46,7 @@ Public Class ScopeTests
                      f.txt_NumSlot3.NumericValueInteger = 33
                      f.cmb_AnalysisType.Text = "P.P. voltage"
                      f.trk_Speed.Value = 7
-                     s.txt_UserText.Text = "first" & vbCrLf & "second"
+                     s.txt_UserText.Text = "first" & vbLf & "second"
                      s.chk_ScopeTrig.Checked = True
                      s.tbar_ScopeVoltage.Value = 16
                      s.txt_SpecMaxFreq.Text = "100"

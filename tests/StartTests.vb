@@ -21,6 +21,13 @@ Public Class StartTests
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "0.000"))
         WriteSlot(98, 2.345)
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "2.345"), OnUi(Function() f.lbl_Value8.Text))
+
+        ' A slot past 999, typed on the way to another, reads as 0 and leaves the sampler running.
+        OnUi(Sub() f.txt_NumSlot8.Text = "1500")
+        Assert.True(WaitFor(Function() f.lbl_Value8.Text = "0.000"), OnUi(Function() f.lbl_Value8.Text))
+        OnUi(Sub() f.txt_NumSlot8.Text = "98")
+        WriteSlot(98, 1.234)
+        Assert.True(WaitFor(Function() f.lbl_Value8.Text = "1.234"), OnUi(Function() f.lbl_Value8.Text))
     End Sub
 
     <Fact>
