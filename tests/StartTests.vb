@@ -23,10 +23,11 @@ Public Class StartTests
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "2.345"), OnUi(Function() f.lbl_Value8.Text))
 
         ' A slot past 999, typed on the way to another, reads as 0 and leaves the sampler running.
+        ' The value is written first, as the peaks jump from 0 at once but creep between two values.
         OnUi(Sub() f.txt_NumSlot8.Text = "1500")
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "0.000"), OnUi(Function() f.lbl_Value8.Text))
-        OnUi(Sub() f.txt_NumSlot8.Text = "98")
         WriteSlot(98, 1.234)
+        OnUi(Sub() f.txt_NumSlot8.Text = "98")
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "1.234"), OnUi(Function() f.lbl_Value8.Text))
     End Sub
 
