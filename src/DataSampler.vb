@@ -96,9 +96,11 @@ Module DataSampler
     ' ==========================================================================================================================================
     Friend Sub DataSampler_UpdateValues(ByVal i As Int32)
 
-        '    b) smooth peaks with selected speed
-        SmoothValue_Pow_Adaptive(Vmax(i), Vpeakpos(i), DatasamplerSpeed)
-        SmoothValue_Pow_Adaptive(Vmin(i), Vpeakneg(i), DatasamplerSpeed)
+        '    b) smooth peaks with selected speed; a window without samples keeps the last peaks
+        If Count(i) > 0 Then
+            SmoothValue_Pow_Adaptive(Vmax(i), Vpeakpos(i), DatasamplerSpeed)
+            SmoothValue_Pow_Adaptive(Vmin(i), Vpeakneg(i), DatasamplerSpeed)
+        End If
         ' Reset to the opposite extremes so that the first sample of the next window sets both
         ' peaks.
         Vpeakpos(i) = Single.MinValue
@@ -107,8 +109,8 @@ Module DataSampler
         '    c) derived values
         Vpp(i) = Vmax(i) - Vmin(i)
         Vmid(i) = (Vmax(i) + Vmin(i)) / 2
-        ' If no sample arrived since the last update, Count is zero and 0/0 gives NaN here.
-        SmoothValue_Pow_Adaptive(Veff(i), Math.Sqrt(VsumSq(i) / Count(i)), DatasamplerSpeed)
+        ' If no sample arrived since the last update, Veff keeps its value.
+        If Count(i) > 0 Then SmoothValue_Pow_Adaptive(Veff(i), Math.Sqrt(VsumSq(i) / Count(i)), DatasamplerSpeed)
         VsumSq(i) = 0
         Count(i) = 0
 

@@ -35,7 +35,7 @@ Module Module_SaveLoad
         ' Drive roots return True without touching the disk.
         Select Case FolderName
             Case "a:\", "b:\", "c:\", "d:\", "e:\", "f:\", "g:\", "h:\", "i:\", "j:\", "k:\", "l:\", _
-                 "m:\", "n:\", "o, ", "p:\", "q:\", "r:\", "s:\", "t:\", "u:\", "v:\", "z:\", "x:\", "y:\" : Return True
+                 "m:\", "n:\", "o:\", "p:\", "q:\", "r:\", "s:\", "t:\", "u:\", "v:\", "z:\", "w:\", "x:\", "y:\" : Return True
             Case Else : Return My.Computer.FileSystem.DirectoryExists(FolderName)
         End Select
 
@@ -50,6 +50,8 @@ Module Module_SaveLoad
 
     Dim SB As Rectangle
     Private Sub GetMaxScreenBounds()
+        ' Started afresh, so a screen removed since the last call no longer counts.
+        SB = Rectangle.Empty
         For Each s As Screen In Screen.AllScreens
             SB = Rectangle.Union(SB, s.WorkingArea)
         Next
@@ -201,12 +203,15 @@ Module Module_SaveLoad
 
     Friend Sub Save_INI(Optional ByVal iniFileName As String = "")
 
+        ' A failed save is reported only for a configuration that the user picked; the settings file
+        ' is saved silently, on every lost focus and at close.
+        Dim ReportError As Boolean = (iniFileName <> "")
         If iniFileName = "" Then iniFileName = Pribevel.PlatformAdjustedFileName(Application.StartupPath & "\" & AssemblyName() & "_INI.txt", "")
         Dim sw As System.IO.StreamWriter = Nothing
 
         Try
 
-            ' Any write error is swallowed, so the file may be left partly written.
+            ' A write error ends the save, so the file may be left partly written.
             sw = IO.File.CreateText(iniFileName)
 
             ' ================================================
@@ -280,13 +285,15 @@ Module Module_SaveLoad
             sw.WriteLine(TabString("Spec_Window", Form2.cmb_Spec_Window.Text))
 
 
-        Catch
+        Catch ex As Exception
+            If ReportError Then MsgBox("The configuration was not saved: " & ex.Message, MsgBoxStyle.Exclamation) : ReportError = False
         End Try
 
         ' In its own Try because sw is Nothing when the file could not be created.
         Try
             sw.Close()
-        Catch
+        Catch ex As Exception
+            If ReportError Then MsgBox("The configuration was not saved: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -321,7 +328,9 @@ Module Module_SaveLoad
 
         Dim sr As System.IO.StreamReader = System.IO.File.OpenText(iniFileName)
         Dim lineNum As Integer = 0
-        While sr.EndOfStream = False
+        ' A file that cannot be opened leaves sr Nothing; the loop is then skipped, not entered on
+        ' the error of its test.
+        While sr IsNot Nothing AndAlso sr.EndOfStream = False
             lineStr = sr.ReadLine
 
             ' Section headers and blank lines match no Case and are ignored; keys may come in any

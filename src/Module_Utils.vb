@@ -19,10 +19,13 @@ Module Module_Utils
     With pbox
       ' A zero client size cannot back a Bitmap, so the image is left unchanged.
       If .ClientSize.Width < 1 Or .ClientSize.Height < 1 Then Exit Sub
-      ' The bitmap is recreated only on a size change and is otherwise reused between frames.
+      ' The bitmap is recreated only on a size change and is otherwise reused between frames; the
+      ' old one is disposed once replaced.
       ' 32 bits, because Mono's PictureBox draws nothing of a 24-bit image as large as the box.
       If .Image Is Nothing OrElse .Image.Width <> .ClientSize.Width OrElse .Image.Height <> .ClientSize.Height Then
+        Dim old As Image = .Image
         .Image = New Bitmap(.ClientRectangle.Width, .ClientRectangle.Height, Imaging.PixelFormat.Format32bppRgb)
+        If old IsNot Nothing Then old.Dispose()
       End If
     End With
   End Sub
@@ -81,8 +84,11 @@ Module Module_Utils
       Exit Sub
     End If
     Dim p As Process = Process.Start(fname)
+    ' A document handed to an application that is already running starts no process to wait for.
+    If p Is Nothing Then Exit Sub
     ' Blocks the calling thread, polling every 100 ms.
     Do : System.Threading.Thread.Sleep(100) : Loop Until p.HasExited
+    p.Dispose()
   End Sub
 
   Dim HalProcess As Process = Nothing

@@ -159,6 +159,7 @@ Module Scope
     ' Invalidate only queues a repaint, so text drawn after it still appears.
     pbox.Invalidate()
     g.DrawString(ScopeText, textFont, Brushes.Azure, 5.0F, 4.0F)
+    g.Dispose()
   End Sub
   Private Sub PrintXY_Left(ByVal g As Graphics, ByVal str As String, ByVal br1 As Brush, ByVal x As Single, ByVal y As Single)
     Dim sz As SizeF

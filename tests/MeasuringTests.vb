@@ -48,9 +48,14 @@ Public Class MeasuringTests
                      f.cmb_Scale.Text = "Volt"
                      Sample()
                      AssertValues(0.4, 0)
+                     ' An update with no sample since the last one keeps the values.
+                     DataSampler.DataSampler_UpdateAll()
+                     AssertValues(0.4, 0)
                      f.cmb_AnalysisType.Text = "Eff. voltage"
                      f.cmb_Scale.Text = "mV"
                      Sample()
+                     AssertValues(200, 0)
+                     DataSampler.DataSampler_UpdateAll()
                      AssertValues(200, 0)
 
                      f.cmb_AnalysisType.Text = "N.F.B."

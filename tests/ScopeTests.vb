@@ -76,6 +76,13 @@ Public Class ScopeTests
                      Assert.Equal("100", s.txt_SpecMaxFreq.Text)
                      Assert.Equal("Hann", s.cmb_Spec_Window.Text)
                      Assert.Equal(top + 40, f.Top)
+
+                     ' A configuration that another program holds open loads nothing, and the load returns.
+                     f.trk_Speed.Value = 1
+                     Using lock As New FileStream(config, FileMode.Open, FileAccess.Read, FileShare.None)
+                         Load_INI(config)
+                     End Using
+                     Assert.Equal(1, f.trk_Speed.Value)
                  End Sub)
             ' Step 16 is 200 mV per division, so 0.5 V reaches 2.5 divisions.
             Assert.True(WaitFor(Function() Math.Abs(TraceTopDivisions() - 2.5) < 0.06), OnUi(Function() TraceTopDivisions()).ToString)
