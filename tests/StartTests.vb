@@ -10,14 +10,15 @@ Public Class StartTests
         Dim v As Version = GetType(Form1).Assembly.GetName().Version
         Assert.Equal("Pribevel AdcTester - V" & v.Major & "." & v.Minor, OnUi(Function() f.Text))
 
-        ' Box 8 reads slot 98; full speed lets MID. voltage jump from 0 to the value at once.
+        ' Box 8 reads slot 98; full speed lets MID. voltage jump from 0 to the value at once. The
+        ' slot is cleared first, as a value left by an earlier run would set the peaks creeping.
+        WriteSlot(98, 0)
         OnUi(Sub()
                  f.txt_NumSlot8.Text = "98"
                  f.trk_Speed.Value = 10
                  f.cmb_AnalysisType.SelectedIndex = 0
                  f.cmb_Scale.SelectedIndex = 0
              End Sub)
-        WriteSlot(98, 0)
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "0.000"))
         WriteSlot(98, 2.345)
         Assert.True(WaitFor(Function() f.lbl_Value8.Text = "2.345"), OnUi(Function() f.lbl_Value8.Text))

@@ -32,6 +32,12 @@ Friend Module Ui
                 t.IsBackground = True
                 t.Start()
                 ready.WaitOne()
+                ' The loop ends before the run's domain unloads, which would else abort the thread,
+                ' perhaps in the middle of a paint.
+                AddHandler AppDomain.CurrentDomain.DomainUnload, Sub(s, e)
+                                                                     m_Invoker.Invoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                                     t.Join(5000)
+                                                                 End Sub
             End If
             Return m_Invoker
         End SyncLock
