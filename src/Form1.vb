@@ -224,7 +224,7 @@ txt_NumSlot3.LostFocus, txt_NumSlot4.LostFocus, txt_NumSlot5.LostFocus, txt_NumS
         If EventsAreEnabled = False Then Exit Sub
         SetParams()
     End Sub
-    Private Sub chk_InputReferred_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles chk_InputReferred.CheckedChanged
+    Private Sub chk_InputReferred_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_InputReferred.CheckedChanged
         If EventsAreEnabled = False Then Exit Sub
         SetParams()
     End Sub
@@ -238,7 +238,7 @@ txt_NumSlot3.LostFocus, txt_NumSlot4.LostFocus, txt_NumSlot5.LostFocus, txt_NumS
         SetParams()
     End Sub
 
-    Private Sub btn_ScopeAndFFT_Click(sender As System.Object, e As System.EventArgs) Handles btn_ScopeAndSpectrum.ClickButtonArea
+    Private Sub btn_ScopeAndSpectrum_ClickButtonArea(sender As System.Object, e As System.EventArgs) Handles btn_ScopeAndSpectrum.ClickButtonArea
         OpenCloseForm2()
 
     End Sub
@@ -329,7 +329,7 @@ txt_NumSlot3.LostFocus, txt_NumSlot4.LostFocus, txt_NumSlot5.LostFocus, txt_NumS
 
     Friend Sub SetLabelColors()
         ' This is the same color as the checked scope button text.
-        Dim BLUEscope As Color = Color.FromArgb(90, 0, 0)
+        Dim ScopeForeColor As Color = Color.FromArgb(90, 0, 0)
         Dim ch As Integer = DataSampler.ScopeChannel
         ' With the scope closed, -1 matches no slot, so no label is highlighted.
         If btn_ScopeAndSpectrum.Checked = False Then ch = -1
@@ -343,14 +343,14 @@ txt_NumSlot3.LostFocus, txt_NumSlot4.LostFocus, txt_NumSlot5.LostFocus, txt_NumS
         lbl_Value7.BackColor = If(ch = 6, Color.Yellow, Color.White)
         lbl_Value8.BackColor = If(ch = 7, Color.Yellow, Color.White)
 
-        lbl_Value1.ForeColor = If(ch = 0, BLUEscope, Color.Black)
-        lbl_Value2.ForeColor = If(ch = 1, BLUEscope, Color.Black)
-        lbl_Value3.ForeColor = If(ch = 2, BLUEscope, Color.Black)
-        lbl_Value4.ForeColor = If(ch = 3, BLUEscope, Color.Black)
-        lbl_Value5.ForeColor = If(ch = 4, BLUEscope, Color.Black)
-        lbl_Value6.ForeColor = If(ch = 5, BLUEscope, Color.Black)
-        lbl_Value7.ForeColor = If(ch = 6, BLUEscope, Color.Black)
-        lbl_Value8.ForeColor = If(ch = 7, BLUEscope, Color.Black)
+        lbl_Value1.ForeColor = If(ch = 0, ScopeForeColor, Color.Black)
+        lbl_Value2.ForeColor = If(ch = 1, ScopeForeColor, Color.Black)
+        lbl_Value3.ForeColor = If(ch = 2, ScopeForeColor, Color.Black)
+        lbl_Value4.ForeColor = If(ch = 3, ScopeForeColor, Color.Black)
+        lbl_Value5.ForeColor = If(ch = 4, ScopeForeColor, Color.Black)
+        lbl_Value6.ForeColor = If(ch = 5, ScopeForeColor, Color.Black)
+        lbl_Value7.ForeColor = If(ch = 6, ScopeForeColor, Color.Black)
+        lbl_Value8.ForeColor = If(ch = 7, ScopeForeColor, Color.Black)
     End Sub
 
 End Class
