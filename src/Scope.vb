@@ -43,37 +43,36 @@ Module Scope
     InitPictureboxImage(pbox)
 
     Dim index As Integer
-    ' w holds the bitmap height and h its width, and the code below uses them that way.
-    Dim w As Integer = pbox.Image.Height
-    Dim h As Integer = pbox.Image.Width
-    Dim ry As Single = w / 2
-    ' Pixels per full-scale unit over 8 vertical divisions: w=400 at 500 mV/div gives 100, so a
+    Dim h As Integer = pbox.Image.Height
+    Dim w As Integer = pbox.Image.Width
+    Dim ry As Single = h / 2
+    ' Pixels per full-scale unit over 8 vertical divisions: h=400 at 500 mV/div gives 100, so a
     ' half-scale sample sits 50 px above the centre.
-    Dim rvScale As Single = w * 1000 / 8 / m_mvDiv
-    ' Spread over ten horizontal divisions: 500 Hz at 100 ms/div with h=500 gives 1 sample per
+    Dim rvScale As Single = h * 1000 / 8 / m_mvDiv
+    ' Spread over ten horizontal divisions: 500 Hz at 100 ms/div with w=500 gives 1 sample per
     ' pixel.
-    Dim samplesPerPixel As Single = m_SampleFreq / 100 * m_msDiv / h
+    Dim samplesPerPixel As Single = m_SampleFreq / 100 * m_msDiv / w
 
     Dim g As Graphics = Graphics.FromImage(pbox.Image)
     g.Clear(BackColor)
 
     ' Y cancelli
     For i As Integer = 0 To 9
-      Dim x As Single = (h * i / 10)
-      g.DrawLine(scalePen, x, 0, x, w)
+      Dim x As Single = (w * i / 10)
+      g.DrawLine(scalePen, x, 0, x, h)
     Next
     For i As Integer = 0 To 7
-      Dim y As Single = (w * i / 8)
-      g.DrawLine(scalePen, 0, y, h, y)
+      Dim y As Single = (h * i / 8)
+      g.DrawLine(scalePen, 0, y, w, y)
     Next
 
     index = DataSampler.fifo1.GetWriteIndex() - 1   'last sample written
 
     ' Searches back up to three screens, capped at 5000 samples, so two edges can be found even
     ' when one screen holds less than a period.
-    Dim scan As Integer = Min(3 * CInt(h * samplesPerPixel), 5000)
-    Dim M As Single = Single.MaxValue
-    Dim MM As Single = Single.MinValue
+    Dim scan As Integer = Min(3 * CInt(w * samplesPerPixel), 5000)
+    Dim vMin As Single = Single.MaxValue
+    Dim vMax As Single = Single.MinValue
     Dim iState As Integer = 0
     Dim trigIndex As Integer
 
@@ -82,8 +81,8 @@ Module Scope
     For i As Integer = index To index - scan Step -1
       Dim v As Single = DataSampler.fifo1.GetElement(i) / 32768.0F
       If neg Then v = -v
-      If v > MM Then MM = v
-      If v < M Then M = v
+      If v > vMax Then vMax = v
+      If v < vMin Then vMin = v
 
       ' State machine for finding rising trigger edge
       Select Case iState
@@ -109,11 +108,11 @@ Module Scope
     Next
     ' Levels sit a quarter of the span inside min and max and apply only from the next frame, so
     ' both are zero on the first. A span of -0.4..0.4 gives -0.2 and 0.2.
-    Dim l1 As Single = (MM - M) * 0.25F
-    LevSignal = MM - l1
-    Lev0 = M + l1
+    Dim l1 As Single = (vMax - vMin) * 0.25F
+    LevSignal = vMax - l1
+    Lev0 = vMin + l1
 
-    index -= CInt(h * samplesPerPixel)
+    index -= CInt(w * samplesPerPixel)
 
     ' antialiasing
     g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -121,7 +120,7 @@ Module Scope
     ' draw samples
     Dim lastx As Integer = -1
     Dim lasty As Single = 0
-    For x As Integer = 0 To h - 1
+    For x As Integer = 0 To w - 1
       'for every pixel we draw
       Dim ix As Integer = CInt(x * samplesPerPixel)
       ' Several samples per column draw vertical strokes showing the span within that pixel.
@@ -140,21 +139,21 @@ Module Scope
     Next x
 
     If m_mvDiv >= 1000 Then
-      g.DrawString((m_mvDiv / 1000).ToString(GCI) & " V", textFont, Brushes.Azure, 5.0F, w - 20)
+      g.DrawString((m_mvDiv / 1000).ToString(GCI) & " V", textFont, Brushes.Azure, 5.0F, h - 20)
     ElseIf m_mvDiv >= 1 Then
-      g.DrawString(m_mvDiv.ToString(GCI) & " mV", textFont, Brushes.Azure, 5.0F, w - 20)
+      g.DrawString(m_mvDiv.ToString(GCI) & " mV", textFont, Brushes.Azure, 5.0F, h - 20)
     Else
-      g.DrawString((m_mvDiv * 1000).ToString(GCI) & " uV", textFont, Brushes.Azure, 5.0F, w - 20)
+      g.DrawString((m_mvDiv * 1000).ToString(GCI) & " uV", textFont, Brushes.Azure, 5.0F, h - 20)
     End If
     If m_msDiv >= 1.0 Then
-      g.DrawString(m_msDiv.ToString(GCI) & " mS", textFont, Brushes.Azure, h - 46, w - 20)
+      g.DrawString(m_msDiv.ToString(GCI) & " mS", textFont, Brushes.Azure, w - 46, h - 20)
     Else
-      g.DrawString((m_msDiv * 1000).ToString(GCI) & " uS", textFont, Brushes.Azure, h - 45, w - 20)
+      g.DrawString((m_msDiv * 1000).ToString(GCI) & " uS", textFont, Brushes.Azure, w - 45, h - 20)
     End If
     ' TriggerMillisec keeps its old value otherwise, so only an edge pair found in this frame is
     ' shown.
     If (trig AndAlso iState = 4) Then
-      PrintXY_Left(g, "Trigger = " & TriggerMillisec.ToString("0", GCI) & " mS  " & (1000 / TriggerMillisec).ToString("0.00", GCI) & " Hz", Brushes.Azure, h - 3, 3.0F)
+      PrintXY_Left(g, "Trigger = " & TriggerMillisec.ToString("0", GCI) & " mS  " & (1000 / TriggerMillisec).ToString("0.00", GCI) & " Hz", Brushes.Azure, w - 3, 3.0F)
     End If
     ' Invalidate only queues a repaint, so text drawn after it still appears.
     pbox.Invalidate()
@@ -162,9 +161,7 @@ Module Scope
     g.Dispose()
   End Sub
   Private Sub PrintXY_Left(ByVal g As Graphics, ByVal str As String, ByVal br1 As Brush, ByVal x As Single, ByVal y As Single)
-    Dim sz As SizeF
-    sz = g.MeasureString(str, textFont)
-    x -= sz.Width
+    x -= g.MeasureString(str, textFont).Width
     g.DrawString(str, textFont, br1, x, y)
   End Sub
 End Module
