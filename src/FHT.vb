@@ -5,7 +5,7 @@
 Public Class FHT
 
     ''' <summary>
-    ''' Form2.cmb_Spec_Window lists these names in this order and selects index 15 by default.
+    ''' Form2.cmb_Spec_Window lists these names in this order and selects BlackmanHarris by default.
     ''' </summary>
     Public Enum WindowTypes
         Rectangular

@@ -306,9 +306,9 @@ Module Module_SaveLoad
     ''' </summary>
     Friend Sub Load_INI(Optional ByVal iniFileName As String = "")
         ' The spectrum window list is filled and given its default selection before any error
-        ' handling, so a missing file or a missing "Spec_Window" key leaves index 15 selected.
+        ' handling, so a missing file or a missing "Spec_Window" key leaves BlackmanHarris selected.
         Combo_InitFromEnum(Form2.cmb_Spec_Window, GetType(FHT.WindowTypes))
-        Form2.cmb_Spec_Window.SelectedIndex = 15
+        Form2.cmb_Spec_Window.SelectedIndex = FHT.WindowTypes.BlackmanHarris
         ' Resume Next makes any failing line, such as a trackbar value out of range, skip to the
         ' next statement, so the other keys still load.
         On Error Resume Next ' maybe no file
